@@ -398,7 +398,7 @@ Public Class cCat
 
     End Function
 
-    Public ReadOnly Property TreeIcon() As Long
+    Public ReadOnly Property TreeIcon() As Short
         Get
             Return iTreeIcon
         End Get

@@ -43,6 +43,18 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("LatestVersion.txt")>  _
+        Public Property UpdateVersionFile() As String
+            Get
+                Return CType(Me("UpdateVersionFile"),String)
+            End Get
+            Set
+                Me("UpdateVersionFile") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
