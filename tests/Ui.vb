@@ -33,7 +33,7 @@ Friend Module Ui
                             If f.Modal AndAlso f.Visible AndAlso answered.Add(f) Then
                                 Seen.Add(TextOf(f))
                                 If pending.Count = 0 Then
-                                    failure = If(failure, New Exception("Unexpected window: " & TextOf(f)))
+                                    failure = If(failure, New Exception("Unexpected window: " & Seen.Last()))
                                     f.DialogResult = DialogResult.Cancel
                                 Else
                                     ' Invoked rather than run in the tick, so that a window the
