@@ -10,6 +10,11 @@ Public Class NewItem
   Public oItem As cItem
 
   ''' <summary>
+  ''' The item's picture, or the one loaded since; Nothing while there is none.
+  ''' </summary>
+  Private oPicture As Image
+
+  ''' <summary>
   ''' An empty itemID asks for a new entry.
   ''' </summary>
   Sub New(ByVal oCat As cCat, ByVal itemID As String)
@@ -41,11 +46,12 @@ Public Class NewItem
     Field7TextBox.Text = oItem.Field7Value
     NotesTextBox.Text = oItem.NoteValue
 
-    ' SaveItemChanges writes every item's picture as a JPEG, so the box always holds an image.
-    If oItem.ImageValue Is Nothing Then
+    ' Without a picture the box shows the DragAndDrop placeholder, which is not copied into oItem.
+    oPicture = oItem.ImageValue
+    If oPicture Is Nothing Then
       ItemPictureBox.Image = My.Resources.DragAndDrop
     Else
-      ItemPictureBox.Image = oItem.ImageValue
+      ItemPictureBox.Image = oPicture
     End If
     ItemPictureBox.Visible = oCat.UseImage
     LoadPictureButton.Visible = oCat.UseImage
@@ -62,7 +68,7 @@ Public Class NewItem
     oItem.Field6Value = Field6TextBox.Text
     oItem.Field7Value = Field7TextBox.Text
     oItem.NoteValue = NotesTextBox.Text
-    oItem.ImageValue = ItemPictureBox.Image
+    oItem.ImageValue = oPicture
     Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
   End Sub
@@ -70,7 +76,8 @@ Public Class NewItem
   Private Sub LoadPictureButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadPictureButton.Click
 
     If OpenPictureDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-      ItemPictureBox.Image = Image.FromFile(OpenPictureDialog.FileName)
+      oPicture = Image.FromFile(OpenPictureDialog.FileName)
+      ItemPictureBox.Image = oPicture
     End If
 
   End Sub

@@ -129,7 +129,8 @@ Public Class cCat
                     Dim newID As Long = 1
                     Dim itemImage As Image = itm.ImageValue
                     Dim stream As New IO.MemoryStream
-                    itemImage.Save(stream, Imaging.ImageFormat.Jpeg)
+                    ' An item without a picture leaves the stream empty.
+                    If itemImage IsNot Nothing Then itemImage.Save(stream, Imaging.ImageFormat.Jpeg)
 
                     Dim dataStorage As New cldata
                     ' The file is opened again for each new item, after the previous item has been
@@ -193,7 +194,7 @@ Public Class cCat
                     '-----------------------------------------------------------------------
                     Dim itemImage As Image = itm.ImageValue
                     Dim stream As New IO.MemoryStream
-                    itemImage.Save(stream, Imaging.ImageFormat.Jpeg)
+                    If itemImage IsNot Nothing Then itemImage.Save(stream, Imaging.ImageFormat.Jpeg)
 
                     Dim dataStorage As New cldata
                     If dataStorage.Open(oReg.DataFilePath, oReg.DataFile) = True Then

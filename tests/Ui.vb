@@ -58,7 +58,7 @@ Friend Module Ui
             End Sub)
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
-        If Not thread.Join(TimeSpan.FromSeconds(120)) Then failure = New TimeoutException("The test's windows did not finish.")
+        If Not thread.Join(TimeSpan.FromSeconds(120)) Then failure = If(failure, New TimeoutException("The test's windows did not finish."))
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.Empty(pending)
     End Sub
