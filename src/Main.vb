@@ -19,7 +19,7 @@ Public Class Main
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
     Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click
@@ -77,7 +77,7 @@ Public Class Main
         CurrentStatusLabel.Text = "Delete Item(s) ..."
         Dim lvItem As ListViewItem = Nothing
         Dim Delete As Boolean = False, DeleteAll As Boolean = False, Multiple As Boolean = False
-        Dim oCor As cCat = Nothing
+        Dim oCat As cCat = Nothing
         ' Multiple set to True suppresses the "Delete All" question. With one selected item it is
         ' never asked; with two or more it is asked once, after the first Yes.
         If lvSecrets.SelectedItems.Count < 2 Then
@@ -105,10 +105,10 @@ Public Class Main
                 ' and are skipped here.
                 If sData.Contains("ITEM") Then
                     Dim pData() As String = Split(sData, "^")
-                    oCor = Nothing
-                    For Each oCor In colCats
-                        If oCor.CatID = pData(1) Then
-                            If oCor.DeleteItem(pData(0)) Then
+                    oCat = Nothing
+                    For Each oCat In colCats
+                        If oCat.CatID = pData(1) Then
+                            If oCat.DeleteItem(pData(0)) Then
                                 If showListItems(tvSecrets.SelectedNode) Then
                                 Else
                                     MsgBox("Unable to Retrieve Data ...", MsgBoxStyle.Critical, Me.Text)
@@ -183,15 +183,15 @@ Public Class Main
             If oData.Open(oReg.DataFilePath, oReg.DataFile) Then
                 Dim Ds As clDataSet
                 Ds = oData.GetDataSet("Category")
-                Dim o As cCat
+                Dim oCat As cCat
                 Do
                     ' Category and field names are decrypted with oReg.decriptThis; Image and
                     ' TreeIcon are used as stored. The ID given to cCat is prefixed with "CAT".
-                    o = New cCat(oReg, "CAT" & Ds.getField("CatID", Nothing), oReg.decriptThis(Ds.getField("CatName", Nothing)), oReg.decriptThis(Ds.getField("Field1Name", Nothing)), oReg.decriptThis(Ds.getField("Field2Name", Nothing)), oReg.decriptThis(Ds.getField("Field3Name", Nothing)), oReg.decriptThis(Ds.getField("Field4Name", Nothing)), oReg.decriptThis(Ds.getField("Field5Name", Nothing)), oReg.decriptThis(Ds.getField("Field6Name", Nothing)), oReg.decriptThis(Ds.getField("Field7Name", Nothing)), Ds.getField("Image", Nothing), Ds.getField("TreeIcon", Nothing))
+                    oCat = New cCat(oReg, "CAT" & Ds.getField("CatID", Nothing), oReg.decriptThis(Ds.getField("CatName", Nothing)), oReg.decriptThis(Ds.getField("Field1Name", Nothing)), oReg.decriptThis(Ds.getField("Field2Name", Nothing)), oReg.decriptThis(Ds.getField("Field3Name", Nothing)), oReg.decriptThis(Ds.getField("Field4Name", Nothing)), oReg.decriptThis(Ds.getField("Field5Name", Nothing)), oReg.decriptThis(Ds.getField("Field6Name", Nothing)), oReg.decriptThis(Ds.getField("Field7Name", Nothing)), Ds.getField("Image", Nothing), Ds.getField("TreeIcon", Nothing))
                     ' The collection key is the raw CatID without the prefix. A duplicate CatID
                     ' makes Collection.Add throw, which is caught below, so loading returns False
                     ' and the form closes.
-                    colCats.Add(o, Ds.getField("CatID", Nothing))
+                    colCats.Add(oCat, Ds.getField("CatID", Nothing))
                 Loop While Ds.NextRow
                 CurrentStatusLabel.Text = "Ready ..."
                 Return True
@@ -308,15 +308,15 @@ Public Class Main
         ' contains "CAT".
         If sData.Contains("ITEM") Then
             Dim pData() As String = Split(sData, "^")
-            Dim oCor As cCat = Nothing
-            For Each oCor In colCats
-                If oCor.CatID = pData(1) Then
+            Dim oCat As cCat = Nothing
+            For Each oCat In colCats
+                If oCat.CatID = pData(1) Then
                     Exit For
                 End If
             Next
-            Dim newItem As New NewItem(oCor, pData(0))
+            Dim newItem As New NewItem(oCat, pData(0))
             If newItem.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If oCor.SaveItemChanges Then
+                If oCat.SaveItemChanges Then
                     If showListItems(tvSecrets.SelectedNode) Then
                     Else
                         MsgBox("Unable to Retrieve Data ...", MsgBoxStyle.Critical, Me.Text)
