@@ -187,11 +187,11 @@ Public Class Main
                 Do
                     ' Category and field names are decrypted with oReg.decriptThis; Image and
                     ' TreeIcon are used as stored. The ID given to cCat is prefixed with "CAT".
-                    oCat = New cCat(oReg, "CAT" & Ds.getField("CatID", Nothing), oReg.decriptThis(Ds.getField("CatName", Nothing)), oReg.decriptThis(Ds.getField("Field1Name", Nothing)), oReg.decriptThis(Ds.getField("Field2Name", Nothing)), oReg.decriptThis(Ds.getField("Field3Name", Nothing)), oReg.decriptThis(Ds.getField("Field4Name", Nothing)), oReg.decriptThis(Ds.getField("Field5Name", Nothing)), oReg.decriptThis(Ds.getField("Field6Name", Nothing)), oReg.decriptThis(Ds.getField("Field7Name", Nothing)), Ds.getField("Image", Nothing), Ds.getField("TreeIcon", Nothing))
+                    oCat = New cCat(oReg, "CAT" & Ds.getField("CatID"), oReg.decriptThis(Ds.getField("CatName")), oReg.decriptThis(Ds.getField("Field1Name")), oReg.decriptThis(Ds.getField("Field2Name")), oReg.decriptThis(Ds.getField("Field3Name")), oReg.decriptThis(Ds.getField("Field4Name")), oReg.decriptThis(Ds.getField("Field5Name")), oReg.decriptThis(Ds.getField("Field6Name")), oReg.decriptThis(Ds.getField("Field7Name")), Ds.getField("Image"), Ds.getField("TreeIcon"))
                     ' The collection key is the raw CatID without the prefix. A duplicate CatID
                     ' makes Collection.Add throw, which is caught below, so loading returns False
                     ' and the form closes.
-                    colCats.Add(oCat, Ds.getField("CatID", Nothing))
+                    colCats.Add(oCat, Ds.getField("CatID"))
                 Loop While Ds.NextRow
                 CurrentStatusLabel.Text = "Ready ..."
                 Return True
@@ -212,7 +212,7 @@ Public Class Main
             ' twice.
             selectedNode.Nodes.Clear()
             Dim oCat As cCat
-            Dim oNode As New TreeNode
+            Dim oNode As TreeNode
             For Each oCat In colCats
                 ' The node key is the category ID so that editSecret can find the node with
                 ' Nodes.Find.
@@ -239,7 +239,7 @@ Public Class Main
             If selectedNode.Level = 0 Then
                 Dim oCat As cCat = Nothing
                 For Each oCat In colCats
-                    lvItem = lvSecrets.Items.Add(oCat.CatName, CType(oCat.TreeIcon, Integer))
+                    lvItem = lvSecrets.Items.Add(oCat.CatName, oCat.TreeIcon)
                     lvItem.Tag = oCat.CatID
                 Next
             ElseIf selectedNode.Level = 1 Then
@@ -253,7 +253,7 @@ Public Class Main
                     Dim oItem As cItem
                     oItem = oCat.FirstItem
                     Do Until oItem Is Nothing
-                        lvItem = lvSecrets.Items.Add(oItem.Field1Value, CType(oCat.TreeIcon, Integer))
+                        lvItem = lvSecrets.Items.Add(oItem.Field1Value, oCat.TreeIcon)
                         lvItem.Tag = oItem.ItemID & "^" & oCat.CatID
                         oItem = oCat.NextItem
                     Loop

@@ -319,7 +319,7 @@ Public Class cCat
 
     Public Function GetItem(ByVal itemID As String) As cItem
         Try
-            Return DirectCast(colItems(itemID), Global.MySecretsVault.cItem)
+            Return DirectCast(colItems(itemID), cItem)
         Catch ex As Exception
             oReg.handleError(ex)
             Return Nothing

@@ -6,7 +6,7 @@ Option Explicit On
 ''' </summary>
 Public Class cItem
 
-    Private sItemID As String = CStr(0)
+    Private sItemID As String = "0"
 
     Private sField1Value As String = ""
     Private sField2Value As String = ""
